@@ -14,25 +14,23 @@ Public Class BadEmailClass
     End Sub
 
     Public Shared Sub SendMail(Subject As String, message As String, email As String, logger As LogMessage)
-        ' Each {0} becomes a line break at String.Format; braces in any input throw
-        ' FormatException, which is caught below.
-        Dim msgHeader As String = "To: " & email & "{0}"
+        Dim msgHeader As String = "To: " & email & Environment.NewLine
         If Attachments.Count > 0 Then
-            msgHeader &= "{0}Attachments:{0}"
+            msgHeader &= Environment.NewLine & "Attachments:" & Environment.NewLine
 
             For Each attachment In Attachments
-                msgHeader &= attachment & "{0}"
+                msgHeader &= attachment & Environment.NewLine
             Next
         End If
 
-        msgHeader &= "{0}" & message
+        msgHeader &= Environment.NewLine & message
 
         Try
             Dim randomNr = New Random()
             ' Next(1, 5) yields 1 to 4, so one send in four fails.
             If randomNr.Next(1, 5) = 1 Then Throw New Exception("An Error has occurred")
 
-            MessageBox.Show(String.Format(msgHeader, Environment.NewLine), Subject, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(msgHeader, Subject, MessageBoxButtons.OK, MessageBoxIcon.Information)
             logger.Invoke("Email was sent.")
         Catch exception As Exception
             logger.Invoke(exception.Message)

@@ -14,23 +14,22 @@ Public Class GoodEmailClass
     End Sub
 
     Public Sub SendMail(Subject As String, message As String, email As String, logger As LogMessage)
-        Dim msgHeader As String = "To: " & email & "{0}"
+        Dim msgHeader As String = "To: " & email & Environment.NewLine
         If _attachments.Count > 0 Then
-            msgHeader &= "{0}Attachments:{0}"
+            msgHeader &= Environment.NewLine & "Attachments:" & Environment.NewLine
 
             For Each attachment In _attachments
-                msgHeader &= attachment & "{0}"
+                msgHeader &= attachment & Environment.NewLine
             Next
         End If
 
-        msgHeader &= "{0}" & message
+        msgHeader &= Environment.NewLine & message
 
         Dim randomNr = New Random()
-        ' One send in four throws. Unlike the shared version, the exception reaches the caller, as
-        ' does a FormatException from braces in any input.
+        ' One send in four throws. Unlike the shared version, the exception reaches the caller.
         If randomNr.Next(1, 5) = 1 Then Throw New Exception("The email could not be send because no internet connection was found.")
 
-        MessageBox.Show(String.Format(msgHeader, Environment.NewLine), Subject, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(msgHeader, Subject, MessageBoxButtons.OK, MessageBoxIcon.Information)
         logger.Invoke("Email was sent.")
     End Sub
 End Class

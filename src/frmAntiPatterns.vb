@@ -16,8 +16,7 @@ Public Class frmAntiPatterns
 
   Private Sub btnSendTestEmailWithAttachment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendTestEmailWithAttachment.Click
     Try
-      ' The attachment is appended before formatting, so the same no-brace rule applies to it as
-      ' in SendMailWithAttachment.
+      ' The attachment is appended before formatting, so it must hold no braces.
       Dim message As String = "To: recipient@billing.example{0}{0}Attachment: "
       Dim attachment As String = "C:\Reports\TestAttachment.txt"
       message &= attachment
@@ -59,17 +58,16 @@ Public Class frmAntiPatterns
   End Sub
 
   Private Sub SendMailWithAttachment(ByVal subject As String, ByVal message As String, ByVal email As String, ByVal attachment As String)
-    ' The attachment path becomes part of the format string before String.Format parses it, so it
-    ' must hold no braces. The email and body go in as arguments, and their text is not parsed.
+    ' The email, attachment path and body go in as arguments, and their text is not parsed.
     Dim msg As String = ("To: {1}{0}{0}Attachment: ")
-    msg &= attachment
+    msg &= "{3}"
     ' The attachment is logged before the message box appears, so it is logged even if the user
     ' never reads the message.
     LogMessage(String.Format("The attachment {0} has been added to the email.", attachment))
     ' With NewLine, "a@b" and "Hi" this yields "To: a@b", a blank line, "Attachment: <path>", a
     ' blank line, then "Hi".
     msg &= "{0}{0}{2}"
-    MessageBox.Show(String.Format(msg, Environment.NewLine, email, message), subject, MessageBoxButtons.OK, MessageBoxIcon.Information)
+    MessageBox.Show(String.Format(msg, Environment.NewLine, email, message, attachment), subject, MessageBoxButtons.OK, MessageBoxIcon.Information)
     LogMessage("Email was sent.")
   End Sub
 

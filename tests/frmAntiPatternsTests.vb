@@ -178,6 +178,34 @@ Public Class frmAntiPatternsTests
     End Sub
 
     <Fact>
+    Public Sub BracesInAMailAreShownAsGiven()
+        Const Address = "{me}@mail.example", Attachment = "C:\{1}.txt", Message = "Hello {0} }{"
+        Dim logged As New List(Of String)
+        Dim good As New GoodEmailClass(), god As New GodClass()
+        good.AddAttachment(Attachment, AddressOf logged.Add)
+        god.AddAttachment(Attachment, AddressOf logged.Add)
+        BadEmailClass.Attachments.Clear()
+        BadEmailClass.AddAttachment(Attachment, AddressOf logged.Add)
+        For Each send In New Action(Of String, String, String, LogMessage)() {AddressOf good.SendMail, AddressOf god.SendMail, AddressOf BadEmailClass.SendMail}
+            Dim boxes As New List(Of ShownBox)
+            For tries = 1 To 60
+                boxes = Ui.Run(
+                    Sub()
+                        Try
+                            send("Hi", Message, Address, AddressOf logged.Add)
+                        Catch failed As Exception When failed.Message.StartsWith("The email could not be send")
+                        End Try
+                    End Sub)
+                If boxes.Any() Then Exit For
+            Next
+            Assert.Equal("To: " & Address & NL & NL & "Attachments:" & NL & Attachment & NL & NL & Message, Assert.Single(boxes).Text)
+        Next
+        Dim withAttachment = GetType(frmAntiPatterns).GetMethod("SendMailWithAttachment", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim box = Assert.Single(Ui.Run(Sub() withAttachment.Invoke(form, {"Hi", Message, Address, Attachment})))
+        Assert.Equal("To: " & Address & NL & NL & "Attachment: " & Attachment & NL & NL & Message, box.Text)
+    End Sub
+
+    <Fact>
     Public Sub PhoneNumbersMustBeTenDigits()
         For Each send In New Action(Of String, String, LogMessage)() {AddressOf SmsClass.SendSms, AddressOf GodClass.SendSms}
             Dim logged As New List(Of String)
