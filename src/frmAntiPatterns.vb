@@ -59,8 +59,7 @@ Public Class frmAntiPatterns
 
   Private Sub SendMailWithAttachment(ByVal subject As String, ByVal message As String, ByVal email As String, ByVal attachment As String)
     ' The email, attachment path and body go in as arguments, and their text is not parsed.
-    Dim msg As String = ("To: {1}{0}{0}Attachment: ")
-    msg &= "{3}"
+    Dim msg As String = "To: {1}{0}{0}Attachment: {3}"
     ' The attachment is logged before the message box appears, so it is logged even if the user
     ' never reads the message.
     LogMessage(String.Format("The attachment {0} has been added to the email.", attachment))
