@@ -198,7 +198,7 @@ Public Class frmAntiPatterns
 
   Private Sub SendGodSms(ByVal phoneNumber As String, ByVal message As String)
     If GodClass.CanSendSms Then
-      ' SMS goes through a shared member, while mail below needs an instance.
+      ' SMS goes through a shared member, while mail above needs an instance.
       GodClass.SendSms(phoneNumber, message, AddressOf LogMessage)
     Else
       MessageBox.Show("You are not allowed to send an sms.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
